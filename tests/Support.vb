@@ -8,6 +8,7 @@ Public MustInherit Class FormTest
     Implements IDisposable
 
     Protected ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly ProfileFile As String = Path.Combine(Dir, "profile.txt")
     Protected ReadOnly Captions As New List(Of String)
     Private ReadOnly Steps As New Queue(Of Action(Of Form))
     Private ReadOnly Known As New List(Of Form)
@@ -15,16 +16,16 @@ Public MustInherit Class FormTest
 
     Protected Sub New()
         Directory.CreateDirectory(Dir)
-        Environment.SetEnvironmentVariable("OUTLOOK_PROFILE", Path.Combine(Dir, "profile.txt"))
+        Environment.SetEnvironmentVariable("OUTLOOK_PROFILE", ProfileFile)
         WriteProfile()
     End Sub
 
     Protected Sub WriteProfile(ParamArray stores() As String)
-        File.WriteAllLines(Path.Combine(Dir, "profile.txt"), stores)
+        File.WriteAllLines(ProfileFile, stores)
     End Sub
 
     Protected Function Profile() As String()
-        Return File.ReadAllLines(Path.Combine(Dir, "profile.txt"))
+        Return File.ReadAllLines(ProfileFile)
     End Function
 
     ''' <summary>A file of this test's folder by the network-style path that GetPSTPath accepts.</summary>
