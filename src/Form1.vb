@@ -83,8 +83,8 @@ Public Class Form1
 
     Function FileExtensionValidated(FileName)
 
-        ' Only an exact, lowercase ".pst" extension passes.
-        If Path.GetExtension(FileName) = ".pst" Then
+        ' Only a ".pst" extension passes, in any case.
+        If LCase(Path.GetExtension(FileName)) = ".pst" Then
             FileExtensionValidated = True
         Else
             FileExtensionValidated = False

@@ -85,8 +85,8 @@ Public Class JobTests
     <Fact>
     Public Sub Loading_a_saved_file_fills_the_import_dialog_with_its_pst_lines()
         LoadSaved("'=====", "' Created with", "", "C:\Mail\old.pst", "C:\Mail\notes.txt", "C:\Mail\OLD.PST", "\\srv\share\b.pst", "", "' 2 items")
-        Assert.Equal({"C:\Mail\old.pst", "\\srv\share\b.pst"}, Import.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-        Assert.Equal({True, True}, Checks())
+        Assert.Equal({"C:\Mail\old.pst", "C:\Mail\OLD.PST", "\\srv\share\b.pst"}, Import.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({True, True, True}, Checks())
         Assert.True(Import.Visible)
         Assert.True(Import.cmdImport.Enabled)
     End Sub

@@ -17,7 +17,7 @@ Public Class RuleTests
     Public Sub FileExtensionValidated_passes_only_pst()
         Using main As New PSTPro.Form1
             Assert.True(main.FileExtensionValidated("C:\a.pst"))
-            Assert.False(main.FileExtensionValidated("C:\a.PST"))
+            Assert.True(main.FileExtensionValidated("C:\a.PST"))
             Assert.False(main.FileExtensionValidated("C:\a.pst.txt"))
         End Using
     End Sub
