@@ -110,11 +110,11 @@ Public Class Form1
             End If
         Next
 
-        If True = (InStr(strPath, ":\") > 0) Then
+        If InStr(strPath, ":\") > 0 Then
             ' Backing up one position keeps the drive letter. For "xxC:\a.pst", InStr gives 4, so
             ' Mid starts at 3 and returns "C:\a.pst".
             GetPSTPath = Mid(strPath, InStr(strPath, ":\") - 1)
-        ElseIf True = (InStr(strPath, "\\") > 0) Then
+        ElseIf InStr(strPath, "\\") > 0 Then
             ' Network paths have no drive letter, so the result starts at the leading "\\".
             GetPSTPath = Mid(strPath, InStr(strPath, "\\"))
         End If
