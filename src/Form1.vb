@@ -148,7 +148,7 @@ Public Class Form1
 
         If SaveFileDialog1.FileName <> "" Then
 
-            Dim fs As System.IO.FileStream = CType(SaveFileDialog1.OpenFile(), System.IO.FileStream)
+            Dim fs As Stream = SaveFileDialog1.OpenFile()
             w = New StreamWriter(fs)
 
             w.WriteLine("'=============================================")
